@@ -7,7 +7,7 @@ Public Class clsReg
         strNames = objReg.GetSubKeyNames
         Dim i As Integer
         For i = 0 To strNames.Length - 1
-            If strNames(i).ToString.Equals("SELRERA") Then
+            If strNames(i).ToString.Equals("SELRERA", StringComparison.OrdinalIgnoreCase) Then
                 CheckReg = True
                 Exit For
             End If
