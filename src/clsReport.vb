@@ -8,7 +8,7 @@ Public Class clsReport
         Dim rptReport As rptPatient
         Dim i As Integer = 0
         Dim intSort As Integer
-        Dim intCat1 As Integer
+        Dim objCat1 As DataRow
         'Transfer the DS 
         'Add PatientResults
         objNewDS.Tables.Add(clsData.DataBase.Tables("Result").Copy())
@@ -36,8 +36,8 @@ Public Class clsReport
         objBL = New clsAnswer.BusinessLogic
         objNewDS.Tables("Question").Columns.Add("Sort")
         objNewDS.Tables("Question").Columns("Sort").DataType = System.Type.GetType("System.Int32")
-        For intCat1 = 1 To 3
-            objRows = objBL.GetParentalQuestions(CInt(intCat1 * CDbl(objPatient.Type)), objPatient.ID)
+        For Each objCat1 In clsData.DataBase.Tables("Cat1").Select("MedID = " & objPatient.Type)
+            objRows = objBL.GetParentalQuestions(objCat1("ID"), objPatient.ID)
             For Each objRow In objRows
                 intSort += 1
                 objRow = objNewDS.Tables("Question").Rows.Add(objRow.ItemArray)

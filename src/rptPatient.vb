@@ -1,0 +1,3 @@
+Public Class rptPatient
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+End Class
