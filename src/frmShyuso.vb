@@ -311,6 +311,7 @@ Public Class frmShyuso
                     objAnswer = New System.Windows.Forms.RadioButton
                     CType(objAnswer, System.Windows.Forms.RadioButton).Checked = blnChecked
                     strQuestion = strQuestion & objRows(k).Item("Desc")
+                    intY = 12 + (k + intOfsetY) * 24
                     cmbBox = New System.Windows.Forms.ComboBox
                     cmbBox.Enabled = blnChecked
                     cmbBox.Text = strAnswer
@@ -333,6 +334,7 @@ Public Class frmShyuso
                     objAnswer = New System.Windows.Forms.CheckBox
                     CType(objAnswer, System.Windows.Forms.CheckBox).Checked = blnChecked
                     strQuestion = strQuestion & objRows(k).Item("Desc")
+                    intY = 12 + (k + intOfsetY) * 24
                     cmbBox = New System.Windows.Forms.ComboBox
                     cmbBox.Enabled = blnChecked
                     cmbBox.Text = strAnswer
