@@ -58,7 +58,7 @@ Public Class frmMonshin
         Dim objTD As New clsPatient.TransportObject
 
         Dim objRow As DataRow
-        Dim Temp(), NewName As String
+        Dim Temp() As Object, NewName As String
 
         ' InputBox returns an empty string on Cancel. That counts as a new name unless the stored
         ' name was also empty.
