@@ -93,6 +93,36 @@ Public MustInherit Class AppTest
         Return objMain
     End Function
 
+    ''' <summary>
+    ''' Opens a new interview from the main window, as a user does, runs Action in it, then saves it
+    ''' under FileName with 終了.
+    ''' </summary>
+    Protected Sub Interview(ByVal TypeID As Integer, ByVal LanguageID As Integer, ByVal FileName As String, ByVal Action As Action(Of frmMonshin))
+        Dim objMain As frmMain = Start("Admin", "admin")
+        objMain.cmbType.SelectedValue = TypeID
+        objMain.cmbLanguage.SelectedValue = LanguageID
+        WhenShown(Of frmMonshin)(Sub(f)
+                                     Action(f)
+                                     AnswerInputBox(FileName)
+                                     f.btnClose.PerformClick()
+                                 End Sub)
+        objMain.btnNew.PerformClick()
+    End Sub
+
+    ''' <summary>Clicks the question link or the answer link with this text.</summary>
+    Protected Shared Sub ClickLink(ByVal Parent As Control, ByVal Text As String)
+        Raise(Find(Of LinkLabel)(Parent, Text), "OnClick")
+    End Sub
+
+    Protected Shared Function Texts(ByVal Parent As Control) As String()
+        Return Parent.Controls.Cast(Of Control)().Select(Function(c) c.Text).ToArray()
+    End Function
+
+    ''' <summary>The patient's results, as AnswerID=Desc, in answer order.</summary>
+    Protected Shared Function Results(Optional ByVal PatientID As Integer = 1) As String()
+        Return clsData.DataBase.Tables("Result").Select("PatientID=" & PatientID, "AnswerID").Select(Function(r) CStr(r("AnswerID")) & "=" & r("Desc").ToString()).ToArray()
+    End Function
+
     ''' <summary>Raises an event as Windows Forms does, through the control's own On method.</summary>
     Protected Shared Sub Raise(ByVal Target As Control, ByVal Method As String)
         Target.GetType().GetMethod(Method, BindingFlags.Instance Or BindingFlags.NonPublic, Nothing, New Type() {GetType(EventArgs)}, Nothing).Invoke(Target, New Object() {EventArgs.Empty})
