@@ -13,7 +13,7 @@ Public Class clsReport
         'Add PatientResults
         objNewDS.Tables.Add(clsData.DataBase.Tables("Result").Copy())
         objRows = objNewDS.Tables("Result").Select("PatientID <> " & objPatient.ID, "InsertDate")
-        For i = 0 To objRows.Length - 2
+        For i = 0 To objRows.Length - 1
             objRows(i).Delete()
         Next
         objNewDS.Tables.Add(clsData.DataBase.Tables("Answer").Copy)
