@@ -65,9 +65,9 @@ Public Class frmkensaku
             objCollection.Add("(InsertDate > #" & dteConverted & "#)")
         End If
         If IsNumeric(txtYearstop.Text) And IsNumeric(txtMonstop.Text) Then
-            ' Day 0 of the following month is the last day of the stop month, e.g. 2004 and 2 give
-            ' DateSerial(2004, 3, 0) = 2004/02/29.
-            dteConverted = DateSerial(CType(txtYearstop.Text, Integer), CType(txtMonstop.Text + 1, Integer), 0)
+            ' Day 1 of the following month ends the stop month, so its last day counts, e.g. 2004
+            ' and 2 give DateSerial(2004, 3, 1) = 2004/03/01.
+            dteConverted = DateSerial(CType(txtYearstop.Text, Integer), CType(txtMonstop.Text + 1, Integer), 1)
             objCollection.Add("(InsertDate < #" & dteConverted & "#)")
         End If
 
