@@ -11,7 +11,9 @@ Public Class frmAdmin
     End Sub
 
     Private Sub frmAdmin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+        ' The table list takes the first focus: Mono's DataGrid fails when it loses the focus with
+        ' no table bound.
+        cmbTables.Select()
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click

@@ -46,6 +46,7 @@ Public Class SetupTests
     Public Sub ATableIsShownEditedAndSavedFromTheMainWindow()
         Dim objMain As frmMain = Start("Admin", "admin")
         WhenShown(Of frmAdmin)(Sub(a)
+                                   Assert.Same(a.cmbTables, a.ActiveControl)
                                    AnswerMsgBox()
                                    a.btnOK.PerformClick()
                                    Assert.Equal({"一件を選択して下さい"}, Messages.Skip(Messages.Count - 1))
@@ -53,7 +54,7 @@ Public Class SetupTests
                                    a.btnOK.PerformClick()
                                    Assert.Same(clsData.DataBase.Tables("Type"), a.dtgGrid.DataSource)
                                    a.dtgGrid(0, 1) = "一般内科"
-                                   a.dtgGrid.CurrentRowIndex = 1
+                                   Raise(a.dtgGrid, "OnLeave")
                                    a.Button1.PerformClick()
                                    a.Close()
                                End Sub)
