@@ -82,6 +82,9 @@ Public Class InterviewTests
                                                                  Dim A As Func(Of String, Object) = Function(strName) s.grpConsultation.Controls(strName)
                                                                  Assert.Equal("What symptom troubles you most? / 一番つらい症状は何ですか", s.grpConsultation.Text)
                                                                  Assert.Equal("I have a rash (choose where) / 発疹がある（場所を選択）", A("Answer26").Text)
+                                                                 ' Each answer has a row of its own.
+                                                                 Dim intTops = s.grpConsultation.Controls.Cast(Of Control)().Where(Function(c) c.Name.StartsWith("Answer")).Select(Function(c) c.Top)
+                                                                 Assert.Equal(intTops.Count(), intTops.Distinct().Count())
                                                                  A("Answer20").Checked = True
                                                                  A("Answer21").Checked = True
                                                                  A("Answer22").Text = "だるい"
