@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports Microsoft.Win32
 
 ' The tests share clsData.DataBase and the screen.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
