@@ -43,6 +43,36 @@ Public Class SearchTests
     End Sub
 
     <Fact>
+    Public Sub DeletingAnInterviewDeletesItsAnswersAndANewInterviewAfterARestartHasNone()
+        Dim Fever As Action(Of frmMonshin) = Sub(f)
+                                                 f.btnYoushin.PerformClick()
+                                                 Find(Of Button)(f.pnlCat2, "症状").PerformClick()
+                                                 ClickLink(f.gpbQuestions, "熱はありますか")
+                                                 CType(f.gpbAnswer.Controls("Answer1"), RadioButton).Checked = True
+                                             End Sub
+        Interview(1, 1, "Smith", Fever)
+        Interview(1, 1, "Jones", Fever)
+        Dim objMain As frmMain = Start("Admin", "admin")
+        WhenShown(Of frmkensaku)(Sub(k)
+                                     k.txtFilenname.Text = "Jones"
+                                     k.btnSearch.PerformClick()
+                                     k.lstBrowser.Items(0).Selected = True
+                                     AnswerMsgBox(DialogResult.Yes)
+                                     k.btnDelete.PerformClick()
+                                     k.btnClose.PerformClick()
+                                 End Sub)
+        objMain.btnSearch.PerformClick()
+        Assert.Equal({1}, Saved("Result").Select(Function(r) CInt(r("PatientID"))))
+        Restart()
+        Interview(1, 1, "Brown", Sub(f)
+                                     f.btnYoushin.PerformClick()
+                                     Assert.Empty(f.pnlAnswered.Controls)
+                                 End Sub)
+        Assert.Equal(2, Saved("Patient", "FileName='Brown'").Single()("ID"))
+        Assert.Empty(Saved("Result", "PatientID=2"))
+    End Sub
+
+    <Fact>
     Public Sub EachFilterNarrowsTheListAloneAndTogether()
         Add(1, 1, "A", #1/15/2026 10:00:00 AM#)
         Add(2, 1, "B", #2/28/2026 6:00:00 PM#)
