@@ -108,6 +108,16 @@ Public MustInherit Class AppTest
         objMain.btnNew.PerformClick()
     End Sub
 
+    ''' <summary>Answers 熱はありますか in 予診画面's 症状 with the radio button AnswerName.</summary>
+    Protected Shared Function ChooseFever(ByVal AnswerName As String) As Action(Of frmMonshin)
+        Return Sub(f)
+                   f.btnYoushin.PerformClick()
+                   Find(Of Button)(f.pnlCat2, "症状").PerformClick()
+                   ClickLink(f.gpbQuestions, "熱はありますか")
+                   CType(f.gpbAnswer.Controls(AnswerName), RadioButton).Checked = True
+               End Sub
+    End Function
+
     ''' <summary>Clicks the question link or the answer link with this text.</summary>
     Protected Shared Sub ClickLink(ByVal Parent As Control, ByVal Text As String)
         Raise(Find(Of LinkLabel)(Parent, Text), "OnClick")

@@ -4,12 +4,7 @@ Public Class ReportTests
     <Fact>
     Public Sub TheReportHoldsThePatientsAnsweredQuestionsInTheChosenLanguage()
         ' Another patient's answer, which the report leaves out.
-        Interview(1, 2, "李", Sub(f)
-                                 f.btnYoushin.PerformClick()
-                                 Find(Of Button)(f.pnlCat2, "症状").PerformClick()
-                                 ClickLink(f.gpbQuestions, "熱はありますか")
-                                 CType(f.gpbAnswer.Controls("Answer1"), RadioButton).Checked = True
-                             End Sub)
+        Interview(1, 2, "李", ChooseFever("Answer1"))
         Interview(2, 2, "張", Sub(f)
                                  Assert.Equal({4, 5, 6}, {f.btnYoushin.Tag, f.btnMonshin.Tag, f.btnSetsumei.Tag})
                                  f.btnYoushin.PerformClick()

@@ -35,15 +35,6 @@ Public Class SavingTests
         objMain.btnSearch.PerformClick()
     End Sub
 
-    Private Function ChooseFever(ByVal AnswerName As String) As Action(Of frmMonshin)
-        Return Sub(f)
-                   f.btnYoushin.PerformClick()
-                   Find(Of Button)(f.pnlCat2, "症状").PerformClick()
-                   ClickLink(f.gpbQuestions, "熱はありますか")
-                   CType(f.gpbAnswer.Controls(AnswerName), RadioButton).Checked = True
-               End Sub
-    End Function
-
     <Fact>
     Public Sub AReopenedInterviewIsUpdatedUnderItsNameAndSplitUnderAnother()
         Interview(1, 1, "Jones", ChooseFever("Answer1"))

@@ -44,14 +44,8 @@ Public Class SearchTests
 
     <Fact>
     Public Sub DeletingAnInterviewDeletesItsAnswersAndANewInterviewAfterARestartHasNone()
-        Dim Fever As Action(Of frmMonshin) = Sub(f)
-                                                 f.btnYoushin.PerformClick()
-                                                 Find(Of Button)(f.pnlCat2, "症状").PerformClick()
-                                                 ClickLink(f.gpbQuestions, "熱はありますか")
-                                                 CType(f.gpbAnswer.Controls("Answer1"), RadioButton).Checked = True
-                                             End Sub
-        Interview(1, 1, "Smith", Fever)
-        Interview(1, 1, "Jones", Fever)
+        Interview(1, 1, "Smith", ChooseFever("Answer1"))
+        Interview(1, 1, "Jones", ChooseFever("Answer1"))
         Dim objMain As frmMain = Start("Admin", "admin")
         WhenShown(Of frmkensaku)(Sub(k)
                                      k.txtFilenname.Text = "Jones"
