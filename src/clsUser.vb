@@ -72,8 +72,10 @@ Public Class clsUser
                 clsData.DataBase.Tables("Users").Rows.Add(objRow)
             Catch ex As Exception
                 add = False
+                Exit Function
             End Try
             clsData.Update()
+            add = True
         End Function
 
         Public Function Authenticate(ByVal User As TranportObject) As Boolean

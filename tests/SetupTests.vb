@@ -11,6 +11,7 @@ Public Class SetupTests
                                    s.chkAdmin.Checked = True
                                    s.btnadd.PerformClick()
                                    Assert.Equal({"suzuki A"}, User())
+                                   Assert.True(New clsUser.BusinessLogic().add(New clsUser.TranportObject With {.UserName = "佐藤", .Password = "sato", .Type = "U"}))
                                    s.cmbUser.Text = "鈴木"
                                    s.txtChagePass.Text = "suzuki2"
                                    s.btnChangePass.PerformClick()
