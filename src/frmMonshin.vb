@@ -60,9 +60,10 @@ Public Class frmMonshin
         Dim objRow As DataRow
         Dim Temp() As Object, NewName As String
 
-        ' InputBox returns an empty string on Cancel. That counts as a new name unless the stored
-        ' name was also empty.
+        ' InputBox returns an empty string on Cancel. For a patient with a stored name that
+        ' cancels the close; with no stored name it saves as it is.
         NewName = InputBox("ファイル名を入力して下ださい。", "ファイル名！", objPatient.FileName)
+        If NewName = "" And objPatient.FileName <> "" Then Exit Sub
 
         ' If they retype the name the same save is same ie no select new patient. '
         If objPatient.FileName = NewName Or bolNewPatient = True Then

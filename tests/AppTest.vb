@@ -61,11 +61,11 @@ Public MustInherit Class AppTest
                                     End Sub)
     End Sub
 
-    ''' <summary>Answers the next InputBox with Text and OK.</summary>
+    ''' <summary>Answers the next InputBox with Text and OK, or with Cancel where Text is Nothing.</summary>
     Protected Sub AnswerInputBox(ByVal Text As String)
         WhenShown("Form", Sub(f)
                               f.Controls.OfType(Of TextBox)().First().Text = Text
-                              f.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK).PerformClick()
+                              f.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = If(Text Is Nothing, DialogResult.Cancel, DialogResult.OK)).PerformClick()
                           End Sub)
     End Sub
 

@@ -40,7 +40,13 @@ Public Class SavingTests
         Interview(1, 1, "Jones", ChooseFever("Answer1"))
         Dim dteFirst As Date = Saved("Patient").Single()("InsertDate")
 
-        Reopen("Jones", "Jones", ChooseFever("Answer2"))
+        ' Cancel in the name prompt keeps the interview open, and OK then saves it.
+        Reopen("Jones", "Jones", Sub(f)
+                                     ChooseFever("Answer2")(f)
+                                     AnswerInputBox(Nothing)
+                                     f.btnClose.PerformClick()
+                                     Assert.True(f.Visible)
+                                 End Sub)
         Dim objRow As DataRow = Saved("Patient").Single()
         Assert.Equal({1, "Jones"}, {objRow("ID"), objRow("FileName")})
         Assert.True(objRow("InsertDate") > dteFirst)
