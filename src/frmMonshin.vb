@@ -28,6 +28,7 @@ Public Class frmMonshin
         If e.Button = Windows.Forms.MouseButtons.Right Then
             If sender.Checked = True Then
                 sender.Checked = False
+                setColorAnswer()
             End If
         End If
     End Sub

@@ -171,6 +171,7 @@ Public Class frmShyuso
         If e.Button = MouseButtons.Right Then
             If sender.Checked = True Then
                 sender.Checked = False
+                setColorAnswer()
             End If
         End If
     End Sub
