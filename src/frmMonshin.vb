@@ -16,6 +16,7 @@ Public Class frmMonshin
         ' tmprow is never assigned, so Nothing is passed to frmShyuso.
         Dim newfrmShyuso As New frmShyuso(objPatient, sender.tag, tmprow, sender.text, objPatient.LanguageID)
         newfrmShyuso.ShowDialog()
+        newfrmShyuso.Dispose()
         ' This runs only after the modal dialog closes, so the answered list is rebuilt once,
         ' after the dialog is done.
         RefreshResults()
@@ -721,10 +722,10 @@ Public Class frmMonshin
 
     Private Sub ClearPanel(ByVal objPanel As Object)
         Dim iCount As Integer
-        ' The count is fixed when the loop starts, and removing index 0 shifts the rest down. With
-        ' no child controls the loop never runs and the caption is left as it is.
+        ' The count is fixed when the loop starts, and disposing index 0 removes it, so the rest
+        ' shift down. With no child controls the loop never runs and the caption is left as it is.
         For iCount = 0 To objPanel.Controls.Count - 1
-            objPanel.Controls.RemoveAt(0)
+            objPanel.Controls(0).Dispose()
             objPanel.text = ""
         Next
     End Sub
