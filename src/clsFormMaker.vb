@@ -30,9 +30,9 @@ Public Class clsFormMaker
                 Return ""
             End If
         End Function
-    Public Function getLanguageLiteral(ByVal LangaugeID As Integer) As Object
+    Public Function getLanguageLiteral(ByVal LanguageID As Integer) As Object
             Dim objRows() As DataRow
-            objRows = clsData.DataBase.Tables("Language").Select("ID=" & LangaugeID)
+            objRows = clsData.DataBase.Tables("Language").Select("ID=" & LanguageID)
             If objRows.Length = 1 Then
                 Return objRows(0)("Desc")
             End If

@@ -4,7 +4,7 @@ Partial Class frmAdmin
     Friend WithEvents dtgGrid As System.Windows.Forms.DataGrid
     Friend WithEvents cmbTables As System.Windows.Forms.ComboBox
     Friend WithEvents btnOK As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnUpdate As System.Windows.Forms.Button
     Private components As System.ComponentModel.IContainer
 
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -23,7 +23,7 @@ Partial Class frmAdmin
         Me.dtgGrid = New System.Windows.Forms.DataGrid()
         Me.cmbTables = New System.Windows.Forms.ComboBox()
         Me.btnOK = New System.Windows.Forms.Button()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.btnUpdate = New System.Windows.Forms.Button()
         CType(Me.dtgGrid, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -54,19 +54,19 @@ Partial Class frmAdmin
         Me.btnOK.TabIndex = 2
         Me.btnOK.Text = "OK"
         '
-        'Button1
+        'btnUpdate
         '
-        Me.Button1.Location = New System.Drawing.Point(320, 538)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(102, 20)
-        Me.Button1.TabIndex = 3
-        Me.Button1.Text = "アップデータ"
+        Me.btnUpdate.Location = New System.Drawing.Point(320, 538)
+        Me.btnUpdate.Name = "btnUpdate"
+        Me.btnUpdate.Size = New System.Drawing.Size(102, 20)
+        Me.btnUpdate.TabIndex = 3
+        Me.btnUpdate.Text = "アップデータ"
         '
         'frmAdmin
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 12)
         Me.ClientSize = New System.Drawing.Size(792, 573)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnUpdate)
         Me.Controls.Add(Me.btnOK)
         Me.Controls.Add(Me.cmbTables)
         Me.Controls.Add(Me.dtgGrid)

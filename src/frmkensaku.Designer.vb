@@ -20,7 +20,7 @@ Partial Class frmkensaku
     Friend WithEvents picLogo As System.Windows.Forms.PictureBox
     Friend WithEvents btnSearch As System.Windows.Forms.Button
     Friend WithEvents btnReentry As System.Windows.Forms.Button
-    Friend WithEvents txtFilenname As System.Windows.Forms.TextBox
+    Friend WithEvents txtFileName As System.Windows.Forms.TextBox
     Friend WithEvents lblFilename As System.Windows.Forms.Label
     Friend WithEvents cmbClinicservice As System.Windows.Forms.ComboBox
     Friend WithEvents cmbSelectlanguage As System.Windows.Forms.ComboBox
@@ -52,7 +52,7 @@ Partial Class frmkensaku
         Me.btnReentry = New System.Windows.Forms.Button
         Me.btnClose = New System.Windows.Forms.Button
         Me.btnSearch = New System.Windows.Forms.Button
-        Me.txtFilenname = New System.Windows.Forms.TextBox
+        Me.txtFileName = New System.Windows.Forms.TextBox
         Me.lblFilename = New System.Windows.Forms.Label
         Me.cmbClinicservice = New System.Windows.Forms.ComboBox
         Me.cmbSelectlanguage = New System.Windows.Forms.ComboBox
@@ -126,13 +126,13 @@ Partial Class frmkensaku
         Me.btnSearch.TabIndex = 15
         Me.btnSearch.Text = "検索"
         '
-        'txtFilenname
+        'txtFileName
         '
-        Me.txtFilenname.Location = New System.Drawing.Point(632, 144)
-        Me.txtFilenname.Name = "txtFilenname"
-        Me.txtFilenname.Size = New System.Drawing.Size(144, 19)
-        Me.txtFilenname.TabIndex = 14
-        Me.txtFilenname.Text = ""
+        Me.txtFileName.Location = New System.Drawing.Point(632, 144)
+        Me.txtFileName.Name = "txtFileName"
+        Me.txtFileName.Size = New System.Drawing.Size(144, 19)
+        Me.txtFileName.TabIndex = 14
+        Me.txtFileName.Text = ""
         '
         'lblFilename
         '
@@ -312,7 +312,7 @@ Partial Class frmkensaku
         Me.Controls.Add(Me.btnReentry)
         Me.Controls.Add(Me.btnClose)
         Me.Controls.Add(Me.btnSearch)
-        Me.Controls.Add(Me.txtFilenname)
+        Me.Controls.Add(Me.txtFileName)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MinimizeBox = False

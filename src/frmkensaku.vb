@@ -11,7 +11,7 @@ Public Class frmkensaku
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub
 
@@ -77,9 +77,9 @@ Public Class frmkensaku
         If (cmbSelectlanguage.SelectedValue > -1) Then
             objCollection.Add("(LanguageID = " & cmbSelectlanguage.SelectedValue & ")")
         End If
-        If (txtFilenname.Text <> "") Then
+        If (txtFileName.Text <> "") Then
             ' Doubled single quotes keep the name inside the filter string literal.
-            objCollection.Add("(FileName = '" & Replace(txtFilenname.Text, "'", "''") & "')")
+            objCollection.Add("(FileName = '" & Replace(txtFileName.Text, "'", "''") & "')")
         End If
 
         Dim intCount As Integer

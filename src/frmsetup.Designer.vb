@@ -18,7 +18,7 @@ Partial Class frmsetup
 
     Friend WithEvents lblAddUser As System.Windows.Forms.Label
     Friend WithEvents TxtAddPass As System.Windows.Forms.TextBox
-    Friend WithEvents LabelChagePass As System.Windows.Forms.Label
+    Friend WithEvents LabelChangePass As System.Windows.Forms.Label
     Friend WithEvents lblTitle1 As System.Windows.Forms.Label
     Friend WithEvents pctLogo As System.Windows.Forms.PictureBox
     Friend WithEvents btnadd As System.Windows.Forms.Button
@@ -26,8 +26,8 @@ Partial Class frmsetup
     Friend WithEvents lblTitle2 As System.Windows.Forms.Label
     Friend WithEvents txtAddUser As System.Windows.Forms.TextBox
     Friend WithEvents cmbUser As System.Windows.Forms.ComboBox
-    Friend WithEvents txtChagePass As System.Windows.Forms.TextBox
-    Friend WithEvents labelChageUser As System.Windows.Forms.Label
+    Friend WithEvents txtChangePass As System.Windows.Forms.TextBox
+    Friend WithEvents labelChangeUser As System.Windows.Forms.Label
     Friend WithEvents btnChangePass As System.Windows.Forms.Button
     Friend WithEvents btnDeleteUser As System.Windows.Forms.Button
     Friend WithEvents labelDeleteUser As System.Windows.Forms.Label
@@ -50,9 +50,9 @@ Partial Class frmsetup
         Me.TxtAddPass = New System.Windows.Forms.TextBox
         Me.txtAddUser = New System.Windows.Forms.TextBox
         Me.cmbUser = New System.Windows.Forms.ComboBox
-        Me.LabelChagePass = New System.Windows.Forms.Label
-        Me.txtChagePass = New System.Windows.Forms.TextBox
-        Me.labelChageUser = New System.Windows.Forms.Label
+        Me.LabelChangePass = New System.Windows.Forms.Label
+        Me.txtChangePass = New System.Windows.Forms.TextBox
+        Me.labelChangeUser = New System.Windows.Forms.Label
         Me.btnChangePass = New System.Windows.Forms.Button
         Me.btnDeleteUser = New System.Windows.Forms.Button
         Me.labelDeleteUser = New System.Windows.Forms.Label
@@ -143,31 +143,31 @@ Partial Class frmsetup
         Me.cmbUser.Size = New System.Drawing.Size(130, 20)
         Me.cmbUser.TabIndex = 19
         '
-        'LabelChagePass
+        'LabelChangePass
         '
-        Me.LabelChagePass.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.LabelChagePass.Location = New System.Drawing.Point(312, 184)
-        Me.LabelChagePass.Name = "LabelChagePass"
-        Me.LabelChagePass.Size = New System.Drawing.Size(56, 16)
-        Me.LabelChagePass.TabIndex = 21
-        Me.LabelChagePass.Text = "パスワード"
+        Me.LabelChangePass.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.LabelChangePass.Location = New System.Drawing.Point(312, 184)
+        Me.LabelChangePass.Name = "LabelChangePass"
+        Me.LabelChangePass.Size = New System.Drawing.Size(56, 16)
+        Me.LabelChangePass.TabIndex = 21
+        Me.LabelChangePass.Text = "パスワード"
         '
-        'txtChagePass
+        'txtChangePass
         '
-        Me.txtChagePass.Location = New System.Drawing.Point(368, 176)
-        Me.txtChagePass.Name = "txtChagePass"
-        Me.txtChagePass.Size = New System.Drawing.Size(128, 19)
-        Me.txtChagePass.TabIndex = 20
-        Me.txtChagePass.Text = ""
+        Me.txtChangePass.Location = New System.Drawing.Point(368, 176)
+        Me.txtChangePass.Name = "txtChangePass"
+        Me.txtChangePass.Size = New System.Drawing.Size(128, 19)
+        Me.txtChangePass.TabIndex = 20
+        Me.txtChangePass.Text = ""
         '
-        'labelChageUser
+        'labelChangeUser
         '
-        Me.labelChageUser.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
-        Me.labelChageUser.Location = New System.Drawing.Point(296, 160)
-        Me.labelChageUser.Name = "labelChageUser"
-        Me.labelChageUser.Size = New System.Drawing.Size(64, 16)
-        Me.labelChageUser.TabIndex = 22
-        Me.labelChageUser.Text = "ユーザーＩＤ"
+        Me.labelChangeUser.Font = New System.Drawing.Font("MS UI Gothic", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(128, Byte))
+        Me.labelChangeUser.Location = New System.Drawing.Point(296, 160)
+        Me.labelChangeUser.Name = "labelChangeUser"
+        Me.labelChangeUser.Size = New System.Drawing.Size(64, 16)
+        Me.labelChangeUser.TabIndex = 22
+        Me.labelChangeUser.Text = "ユーザーＩＤ"
         '
         'btnChangePass
         '
@@ -243,9 +243,9 @@ Partial Class frmsetup
         Me.Controls.Add(Me.labelDeleteUser)
         Me.Controls.Add(Me.cmbDeleteUser)
         Me.Controls.Add(Me.btnChangePass)
-        Me.Controls.Add(Me.labelChageUser)
-        Me.Controls.Add(Me.LabelChagePass)
-        Me.Controls.Add(Me.txtChagePass)
+        Me.Controls.Add(Me.labelChangeUser)
+        Me.Controls.Add(Me.LabelChangePass)
+        Me.Controls.Add(Me.txtChangePass)
         Me.Controls.Add(Me.cmbUser)
         Me.Controls.Add(Me.lblTitle1)
         Me.Controls.Add(Me.pctLogo)

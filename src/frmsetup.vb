@@ -1,6 +1,6 @@
 Public Class frmsetup
 
-    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnadd.Click
+    Private Sub btnadd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnadd.Click
         Dim obj As New clsUser.BusinessLogic
         Dim Tran As New clsUser.TranportObject
 
@@ -48,7 +48,7 @@ Public Class frmsetup
         Dim obj As New clsUser.BusinessLogic
         Dim Tran As New clsUser.TranportObject
 
-        If txtChagePass.Text = "" Then
+        If txtChangePass.Text = "" Then
             Call MsgBox("パスワードを入力してください。", 16, "エラー")
             Exit Sub
         End If
@@ -56,7 +56,7 @@ Public Class frmsetup
         ' SelectedValue comes from the list's value member, so this relies on fillCombo having
         ' bound it; with no user selected it is Nothing.
         Tran.ID = cmbUser.SelectedValue
-        Tran.Password = txtChagePass.Text
+        Tran.Password = txtChangePass.Text
         Tran.Type = HandleAdmin(chkAdminChange.Checked)
 
         obj.Update(Tran)
@@ -70,7 +70,7 @@ Public Class frmsetup
         chkAdminChange.Checked = False
         txtAddUser.Text = ""
         TxtAddPass.Text = ""
-        txtChagePass.Text = ""
+        txtChangePass.Text = ""
     End Sub
 
     Private Sub BtnDeleteUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteUser.Click

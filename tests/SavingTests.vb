@@ -21,7 +21,7 @@ Public Class SavingTests
     Private Sub Reopen(ByVal OldName As String, ByVal NewName As String, ByVal Action As Action(Of frmMonshin))
         Dim objMain As frmMain = Start("Admin", "admin")
         WhenShown(Of frmkensaku)(Sub(k)
-                                     k.txtFilenname.Text = OldName
+                                     k.txtFileName.Text = OldName
                                      k.btnSearch.PerformClick()
                                      k.lstBrowser.Items(0).Selected = True
                                      WhenShown(Of frmMonshin)(Sub(f)

@@ -48,7 +48,7 @@ Public Class SearchTests
         Interview(1, 1, "Jones", ChooseFever("Answer1"))
         Dim objMain As frmMain = Start("Admin", "admin")
         WhenShown(Of frmkensaku)(Sub(k)
-                                     k.txtFilenname.Text = "Jones"
+                                     k.txtFileName.Text = "Jones"
                                      k.btnSearch.PerformClick()
                                      k.lstBrowser.Items(0).Selected = True
                                      AnswerMsgBox(DialogResult.Yes)
@@ -82,7 +82,7 @@ Public Class SearchTests
                 k.txtMonstop.Text = strParts(3)
                 k.cmbClinicservice.SelectedValue = intType
                 k.cmbSelectlanguage.SelectedValue = intLanguage
-                k.txtFilenname.Text = strName
+                k.txtFileName.Text = strName
                 k.btnSearch.PerformClick()
                 Return Listed(k)
             End Function

@@ -13,7 +13,7 @@ Public Class SetupTests
                                    Assert.Equal({"suzuki A"}, User())
                                    Assert.True(New clsUser.BusinessLogic().add(New clsUser.TranportObject With {.UserName = "佐藤", .Password = "sato", .Type = "U"}))
                                    s.cmbUser.Text = "鈴木"
-                                   s.txtChagePass.Text = "suzuki2"
+                                   s.txtChangePass.Text = "suzuki2"
                                    s.btnChangePass.PerformClick()
                                    Assert.Equal({"suzuki2 U"}, User())
                                    s.cmbDeleteUser.Text = "鈴木"
@@ -56,7 +56,7 @@ Public Class SetupTests
                                    Assert.Same(clsData.DataBase.Tables("Type"), a.dtgGrid.DataSource)
                                    a.dtgGrid(0, 1) = "一般内科"
                                    Raise(a.dtgGrid, "OnLeave")
-                                   a.Button1.PerformClick()
+                                   a.btnUpdate.PerformClick()
                                    a.Close()
                                End Sub)
         objMain.btnAdmin.PerformClick()
