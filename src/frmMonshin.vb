@@ -12,9 +12,7 @@ Public Class frmMonshin
 #Region "Event Handlers"
 
     Private Sub LinksNewWindow_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim tmprow() As DataRow
-        ' tmprow is never assigned, so Nothing is passed to frmShyuso.
-        Dim newfrmShyuso As New frmShyuso(objPatient, sender.tag, tmprow, sender.text, objPatient.LanguageID)
+        Dim newfrmShyuso As New frmShyuso(objPatient, sender.tag, Nothing, sender.text, objPatient.LanguageID)
         newfrmShyuso.ShowDialog()
         newfrmShyuso.Dispose()
         ' This runs only after the modal dialog closes, so the answered list is rebuilt once,
@@ -357,22 +355,22 @@ Public Class frmMonshin
         ClearPanel(gpbAnswer)
 
         Dim boolChecked As Boolean
-        Dim intType, intExtras, intHeight As Integer
+        Dim intType, intY, intHeight As Integer
         Dim objMonshinFunc As New clsFormMaker
         Dim objBL As New clsAnswer.BusinessLogic
         Dim drChecked() As DataRow
         Dim drItems() As DataRow
         Dim strDesc As String
-        Dim objChoice As String
+        Dim strAnswer As String
         Dim sngRow As Short
-        Dim sngType3, sngType4, sngType5 As Integer
-        Dim objTextBox3, objTextBox4 As TextBox
+        Dim intOffsetY As Integer
+        Dim txtDetail4, txtDetail5 As TextBox
         Dim objLabel As Label
         Dim iCount As Integer
-        Dim ResizeBox4, ResizeBox5 As ComboBox
-        ' sngType3 counts the extra lines taken by types 3, 4, 5, 7, 8 and 9. Each one pushes
+        Dim cmbDetail8, cmbDetail9 As ComboBox
+        ' intOffsetY counts the extra lines taken by types 3, 4, 5, 7, 8 and 9. Each one pushes
         ' every later row down by 28 pixels.
-        sngType3 = 0
+        intOffsetY = 0
 
         intHeight = 28
 
@@ -386,14 +384,14 @@ Public Class frmMonshin
             ' unchecked with no text.
             If drChecked.Length = 1 Then
                 boolChecked = True
-                objChoice = IIf(IsDBNull(drChecked(0).Item("Desc")), "", drChecked(0).Item("Desc"))
+                strAnswer = IIf(IsDBNull(drChecked(0).Item("Desc")), "", drChecked(0).Item("Desc"))
             Else
                 boolChecked = False
-                objChoice = ""
+                strAnswer = ""
             End If
 
             ' Row 2 after one extra line gives 25 + (2 + 1) * 28 = 109.
-            intExtras = 25 + ((sngRow + sngType3) * intHeight)
+            intY = 25 + ((sngRow + intOffsetY) * intHeight)
 
             Select Case intType
                 Case 1 ' radio button
@@ -414,18 +412,18 @@ Public Class frmMonshin
 
                     objLabel = New Label
                     objLabel.Text = objLabel.Text + strDesc
-                    objLabel.Location = New Point(8, intExtras)
+                    objLabel.Location = New Point(8, intY)
                     objLabel.Size = New System.Drawing.Size(720, 13)
                     objLabel.ForeColor = Color.Black
 
                     objAnswer = New TextBox
-                    strDesc = objChoice
+                    strDesc = strAnswer
                     gpbAnswer.Controls.Add(objLabel)
 
                     ' The text box sits 18 pixels under its label, and the following rows shift
                     ' down one more slot.
-                    intExtras = 43 + ((sngRow + sngType3) * intHeight)
-                    sngType3 = sngType3 + 1
+                    intY = 43 + ((sngRow + intOffsetY) * intHeight)
+                    intOffsetY = intOffsetY + 1
                     AddHandler CType(objAnswer, TextBox).Validated, AddressOf AnswerType3_Validated
 
                 Case 4 ' radio button +Box
@@ -433,37 +431,37 @@ Public Class frmMonshin
                     DirectCast(objAnswer, RadioButton).Checked = boolChecked
                     strDesc = strDesc & objRows(sngRow).Item("Desc")
 
-                    objTextBox3 = New TextBox
-                    objTextBox3.Enabled = boolChecked
-                    objTextBox3.Text = objChoice
+                    txtDetail4 = New TextBox
+                    txtDetail4.Enabled = boolChecked
+                    txtDetail4.Text = strAnswer
                     ' The box sits 21 pixels under the choice control's position on the same row.
-                    objTextBox3.Location = New System.Drawing.Point(8, 46 + ((sngRow + sngType3) * intHeight))
-                    objTextBox3.Size = New System.Drawing.Size(720, 19)
-                    objTextBox3.Name = objRows(sngRow).Item("ID")
-                    objTextBox3.Tag = objRows(sngRow).Item("ID")
+                    txtDetail4.Location = New System.Drawing.Point(8, 46 + ((sngRow + intOffsetY) * intHeight))
+                    txtDetail4.Size = New System.Drawing.Size(720, 19)
+                    txtDetail4.Name = objRows(sngRow).Item("ID")
+                    txtDetail4.Tag = objRows(sngRow).Item("ID")
 
-                    sngType3 = sngType3 + 1
+                    intOffsetY = intOffsetY + 1
                     AddHandler DirectCast(objAnswer, RadioButton).MouseDown, AddressOf RadioUncheck_RightClick
-                    AddHandler CType(objTextBox3, TextBox).Validated, AddressOf AnswerType4_Validated
+                    AddHandler txtDetail4.Validated, AddressOf AnswerType4_Validated
                     AddHandler CType(objAnswer, RadioButton).CheckedChanged, AddressOf AnswerType4_CheckedChange
-                    gpbAnswer.Controls.Add(objTextBox3)
+                    gpbAnswer.Controls.Add(txtDetail4)
                 Case 5 ' checkbox + Box
                     objAnswer = New CheckBox
                     DirectCast(objAnswer, CheckBox).Checked = boolChecked
                     strDesc = strDesc & objRows(sngRow).Item("Desc")
 
-                    objTextBox4 = New TextBox
-                    objTextBox4.Enabled = boolChecked
-                    objTextBox4.Text = objChoice
-                    objTextBox4.Name = objRows(sngRow).Item("ID")
-                    objTextBox4.Location = New System.Drawing.Point(8, 46 + ((sngRow + sngType3) * intHeight))
-                    objTextBox4.Size = New System.Drawing.Size(720, 19)
-                    objTextBox4.Tag = objRows(sngRow).Item("ID")
+                    txtDetail5 = New TextBox
+                    txtDetail5.Enabled = boolChecked
+                    txtDetail5.Text = strAnswer
+                    txtDetail5.Name = objRows(sngRow).Item("ID")
+                    txtDetail5.Location = New System.Drawing.Point(8, 46 + ((sngRow + intOffsetY) * intHeight))
+                    txtDetail5.Size = New System.Drawing.Size(720, 19)
+                    txtDetail5.Tag = objRows(sngRow).Item("ID")
 
-                    sngType3 = sngType3 + 1
-                    AddHandler CType(objTextBox4, TextBox).Validated, AddressOf AnswerType5_Validated
+                    intOffsetY = intOffsetY + 1
+                    AddHandler txtDetail5.Validated, AddressOf AnswerType5_Validated
                     AddHandler CType(objAnswer, CheckBox).CheckedChanged, AddressOf AnswerType5_CheckedChange
-                    gpbAnswer.Controls.Add(objTextBox4)
+                    gpbAnswer.Controls.Add(txtDetail5)
                 Case 6 'Click
                     objAnswer = New LinkLabel
                     If boolChecked = True Then
@@ -476,16 +474,16 @@ Public Class frmMonshin
                     strDesc = strDesc & objRows(sngRow).Item("Desc")
                     objLabel = New Label
                     objLabel.Text = objLabel.Text + strDesc
-                    objLabel.Location = New Point(8, intExtras + 3)
+                    objLabel.Location = New Point(8, intY + 3)
                     objLabel.Size = New System.Drawing.Size(720, 13)
                     objLabel.ForeColor = Color.Black
                     gpbAnswer.Controls.Add(objLabel)
                     objAnswer = New ComboBox
-                    strDesc = objChoice
+                    strDesc = strAnswer
                     ' The combo sits 20 pixels below its label, which is itself drawn 3 pixels
                     ' lower.
-                    intExtras = 45 + ((sngRow + sngType3) * intHeight)
-                    sngType3 = sngType3 + 1
+                    intY = 45 + ((sngRow + intOffsetY) * intHeight)
+                    intOffsetY = intOffsetY + 1
 
                     drItems = objBL.GetComboItems(objRows(sngRow).Item("ID"))
                     For iCount = 0 To drItems.Length - 1
@@ -501,59 +499,59 @@ Public Class frmMonshin
                     DirectCast(objAnswer, RadioButton).Checked = boolChecked
                     strDesc = strDesc & objRows(sngRow).Item("Desc")
 
-                    ResizeBox4 = New ComboBox
-                    ResizeBox4.Enabled = boolChecked
-                    ResizeBox4.Text = objChoice
-                    ResizeBox4.Location = New System.Drawing.Point(8, 46 + ((sngRow + sngType3) * intHeight))
-                    ResizeBox4.Size = New System.Drawing.Size(720, 19)
-                    ResizeBox4.Name = objRows(sngRow).Item("ID")
-                    ResizeBox4.Tag = objRows(sngRow).Item("ID")
+                    cmbDetail8 = New ComboBox
+                    cmbDetail8.Enabled = boolChecked
+                    cmbDetail8.Text = strAnswer
+                    cmbDetail8.Location = New System.Drawing.Point(8, 46 + ((sngRow + intOffsetY) * intHeight))
+                    cmbDetail8.Size = New System.Drawing.Size(720, 19)
+                    cmbDetail8.Name = objRows(sngRow).Item("ID")
+                    cmbDetail8.Tag = objRows(sngRow).Item("ID")
 
                     ' add the expansion information to the dropdown 
                     drItems = objBL.GetComboItems(objRows(sngRow).Item("ID"))
-                    For sngType4 = 0 To drItems.Length - 1
-                        ResizeBox4.Items.Add(drItems(sngType4).Item("Desc"))
+                    For iCount = 0 To drItems.Length - 1
+                        cmbDetail8.Items.Add(drItems(iCount).Item("Desc"))
 
                     Next
 
-                    sngType3 = sngType3 + 1
+                    intOffsetY = intOffsetY + 1
                     AddHandler DirectCast(objAnswer, RadioButton).MouseDown, AddressOf RadioUncheck_RightClick
-                    AddHandler CType(ResizeBox4, ComboBox).Validated, AddressOf AnswerType4_Validated
+                    AddHandler cmbDetail8.Validated, AddressOf AnswerType4_Validated
                     AddHandler CType(objAnswer, RadioButton).CheckedChanged, AddressOf AnswerType4_CheckedChange
-                    gpbAnswer.Controls.Add(ResizeBox4)
+                    gpbAnswer.Controls.Add(cmbDetail8)
 
                 Case 9 ' checkbox + BoxList
                     objAnswer = New CheckBox
                     DirectCast(objAnswer, CheckBox).Checked = boolChecked
                     strDesc = strDesc & objRows(sngRow).Item("Desc")
 
-                    ResizeBox5 = New ComboBox
-                    ResizeBox5.Enabled = boolChecked
-                    ResizeBox5.Text = objChoice
-                    ResizeBox5.Location = New System.Drawing.Point(8, 46 + ((sngRow + sngType3) * intHeight))
-                    ResizeBox5.Size = New System.Drawing.Size(720, 19)
-                    ResizeBox5.Name = objRows(sngRow).Item("ID")
-                    ResizeBox5.Tag = objRows(sngRow).Item("ID")
+                    cmbDetail9 = New ComboBox
+                    cmbDetail9.Enabled = boolChecked
+                    cmbDetail9.Text = strAnswer
+                    cmbDetail9.Location = New System.Drawing.Point(8, 46 + ((sngRow + intOffsetY) * intHeight))
+                    cmbDetail9.Size = New System.Drawing.Size(720, 19)
+                    cmbDetail9.Name = objRows(sngRow).Item("ID")
+                    cmbDetail9.Tag = objRows(sngRow).Item("ID")
 
                     ' add the expansion information to the dropdown 
                     drItems = objBL.GetComboItems(objRows(sngRow).Item("ID"))
-                    For sngType5 = 0 To drItems.Length - 1
-                        ResizeBox5.Items.Add(drItems(sngType5).Item("Desc"))
+                    For iCount = 0 To drItems.Length - 1
+                        cmbDetail9.Items.Add(drItems(iCount).Item("Desc"))
 
                     Next
 
-                    sngType3 = sngType3 + 1
+                    intOffsetY = intOffsetY + 1
                     AddHandler DirectCast(objAnswer, CheckBox).MouseDown, AddressOf RadioUncheck_RightClick
                     ' The type 4 handlers locate the combo by Name and use only Checked, Text and
                     ' Tag, which these controls provide.
-                    AddHandler CType(ResizeBox5, ComboBox).Validated, AddressOf AnswerType4_Validated
+                    AddHandler cmbDetail9.Validated, AddressOf AnswerType4_Validated
                     AddHandler CType(objAnswer, CheckBox).CheckedChanged, AddressOf AnswerType4_CheckedChange
-                    gpbAnswer.Controls.Add(ResizeBox5)
+                    gpbAnswer.Controls.Add(cmbDetail9)
 
             End Select
 
             objAnswer.ForeColor = Color.Black
-            objAnswer.Location = New System.Drawing.Point(8, intExtras)
+            objAnswer.Location = New System.Drawing.Point(8, intY)
             objAnswer.Size = New System.Drawing.Size(720, 28)
             objAnswer.Text = strDesc
             objAnswer.Name = "Answer" & objRows(sngRow).Item("ID")
