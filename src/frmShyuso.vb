@@ -41,12 +41,12 @@ Public Class frmShyuso
 
         ' Types 1 and 2 save a selection with no text. Checking adds the patient's answer and
         ' unchecking deletes it.
-        If CBool(sender.Checked) Then
-            objTransportObject.AnswerID = CInt(sender.tag)
+        If sender.Checked Then
+            objTransportObject.AnswerID = sender.tag
             objTransportObject.PatientID = objPatient.ID
             objSystem.add(objTransportObject)
         Else
-            objTransportObject.AnswerID = CInt(sender.Tag)
+            objTransportObject.AnswerID = sender.Tag
             objTransportObject.PatientID = objPatient.ID
             objSystem.delete(objTransportObject)
         End If
@@ -55,24 +55,22 @@ Public Class frmShyuso
         Dim objSystem As New clsAnswer.BusinessLogic
         Dim objTransportObject As New clsAnswer.TransportObject
 
-        objTransportObject.AnswerID = CInt(sender.tag)
+        objTransportObject.AnswerID = sender.tag
         objTransportObject.PatientID = objPatient.ID
 
-        If CBool(sender.Checked) Then
+        If sender.Checked Then
             objSystem.add(objTransportObject)
         Else
             objSystem.delete(objTransportObject)
         End If
-
-        Dim objRadio As RadioButton
     End Sub
     Private Sub AnswerType3_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim objSystem As New clsAnswer.BusinessLogic
         Dim objTransportObject As New clsAnswer.TransportObject
 
-        objTransportObject.AnswerID = CInt(sender.tag)
+        objTransportObject.AnswerID = sender.tag
         objTransportObject.PatientID = objPatient.ID
-        objTransportObject.Desc = CStr(sender.text)
+        objTransportObject.Desc = sender.text
         If sender.text <> "" Then
             ' When add returns False, the existing record is updated with the new text. Clearing
             ' the text deletes the answer. This handler also serves the free combo of type 7.
@@ -83,7 +81,6 @@ Public Class frmShyuso
             objSystem.delete(objTransportObject)
         End If
 
-        Dim objRadio As RadioButton
     End Sub
     Private Sub AnswerType4_CheckedChange(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim objSystem As New clsAnswer.BusinessLogic
@@ -100,13 +97,13 @@ Public Class frmShyuso
             End If
         Next objTextBox
 
-        If CBool(sender.Checked) Then
-            objTransportObject.AnswerID = CInt(sender.tag)
+        If sender.Checked Then
+            objTransportObject.AnswerID = sender.tag
             objTransportObject.PatientID = objPatient.ID
             objSystem.add(objTransportObject)
             objTextBox.Enabled = True
         Else
-            objTransportObject.AnswerID = CInt(sender.Tag)
+            objTransportObject.AnswerID = sender.Tag
             objTransportObject.PatientID = objPatient.ID
             objSystem.delete(objTransportObject)
             objTextBox.Text = ""
@@ -117,14 +114,13 @@ Public Class frmShyuso
         Dim objSystem As New clsAnswer.BusinessLogic
         Dim objTransportObject As New clsAnswer.TransportObject
 
-        objTransportObject.AnswerID = CInt(sender.tag)
+        objTransportObject.AnswerID = sender.tag
         objTransportObject.PatientID = objPatient.ID
-        objTransportObject.Desc = CStr(sender.text)
+        objTransportObject.Desc = sender.text
         ' This only updates. The box is enabled only while its option is checked, and checking the
         ' option has already called add.
         objSystem.Update(objTransportObject)
 
-        Dim objRadio As RadioButton
     End Sub
     Private Sub AnswerType5_CheckedChange(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim objSystem As New clsAnswer.BusinessLogic
@@ -138,13 +134,13 @@ Public Class frmShyuso
             End If
         Next objTextBox
 
-        If CBool(sender.Checked) Then
-            objTransportObject.AnswerID = CInt(sender.tag)
+        If sender.Checked Then
+            objTransportObject.AnswerID = sender.tag
             objTransportObject.PatientID = objPatient.ID
             objSystem.add(objTransportObject)
             objTextBox.Enabled = True
         Else
-            objTransportObject.AnswerID = CInt(sender.Tag)
+            objTransportObject.AnswerID = sender.Tag
             objTransportObject.PatientID = objPatient.ID
             objSystem.delete(objTransportObject)
             objTextBox.Text = ""
@@ -155,12 +151,11 @@ Public Class frmShyuso
         Dim objSystem As New clsAnswer.BusinessLogic
         Dim objTransportObject As New clsAnswer.TransportObject
 
-        objTransportObject.AnswerID = CInt(sender.tag)
+        objTransportObject.AnswerID = sender.tag
         objTransportObject.PatientID = objPatient.ID
-        objTransportObject.Desc = CStr(sender.text)
+        objTransportObject.Desc = sender.text
         objSystem.Update(objTransportObject)
 
-        Dim objRadio As RadioButton
     End Sub
     ''' <summary>
     ''' This lets the user clear an option with a right click. Radio buttons in one group box are
@@ -178,7 +173,7 @@ Public Class frmShyuso
     Private Sub ShowAnswer(ByVal objRows() As DataRow)
         Dim intType As Integer
         Dim intY As Integer
-        Dim intOfsetY As Integer
+        Dim intOffsetY As Integer
         Dim objRow() As DataRow
         Dim objAnswerSystem As clsAnswer.BusinessLogic
         Dim objFormMaker As New clsFormMaker()
@@ -186,7 +181,7 @@ Public Class frmShyuso
         Dim k As Short
         Dim blnChecked As Boolean
         Dim strAnswer As String
-        Dim strQuestion As String
+        Dim strDesc As String
         Dim lblQuestion As Label
         Dim txtBox As TextBox
         Dim cmbBox As ComboBox
@@ -194,20 +189,20 @@ Public Class frmShyuso
         Call ClearPanel(Me.grpConsultation)
 
         objAnswerSystem = New clsAnswer.BusinessLogic
-        intOfsetY = 0
+        intOffsetY = 0
         ' The loop counter is a Short, so the row count must fit in that range. An empty array
         ' leaves the panel cleared with no answers.
-        For k = 0 To CShort(objRows.Length - 1)
+        For k = 0 To objRows.Length - 1
             ' The caption is the translated answer text followed by the row's own Desc.
-            strQuestion = objFormMaker.GetAnswerTranslation(CInt(objRows(k).Item("ID")), objPatient.LanguageID)
-            intType = CInt(objRows(k).Item("Type"))
+            strDesc = objFormMaker.GetAnswerTranslation(objRows(k).Item("ID"), objPatient.LanguageID)
+            intType = objRows(k).Item("Type")
 
-            objRow = objAnswerSystem.getResult(CInt(objRows(k).Item("ID")), objPatient.ID)
+            objRow = objAnswerSystem.getResult(objRows(k).Item("ID"), objPatient.ID)
             ' Exactly one stored result marks the option as chosen. A null Desc becomes "" so it
             ' can be shown as text.
             If objRow.Length = 1 Then
                 blnChecked = True
-                strAnswer = CStr(IIf(IsDBNull(objRow(0).Item("Desc")), "", objRow(0).Item("Desc")))
+                strAnswer = IIf(IsDBNull(objRow(0).Item("Desc")), "", objRow(0).Item("Desc"))
             Else
                 blnChecked = False
                 strAnswer = ""
@@ -219,48 +214,48 @@ Public Class frmShyuso
                     ' Checked is set before the CheckedChanged handler is attached, so restoring a
                     ' saved selection does not write it back through add.
                     CType(objAnswer, System.Windows.Forms.RadioButton).Checked = blnChecked
-                    strQuestion = strQuestion & objRows(k).Item("Desc")
-                    ' Each row is 24 pixels tall. intOfsetY counts the extra rows used by earlier
+                    strDesc = strDesc & objRows(k).Item("Desc")
+                    ' Each row is 24 pixels tall. intOffsetY counts the extra rows used by earlier
                     ' text, label or combo lines. For example, at k = 2 after one type 4 row, y =
                     ' 12 + (2 + 1) * 24 = 84.
-                    intY = 12 + (k + intOfsetY) * 24
+                    intY = 12 + (k + intOffsetY) * 24
                     AddHandler CType(objAnswer, System.Windows.Forms.RadioButton).CheckedChanged, AddressOf Me.AnswerType1_CheckedChange
                 Case 2
                     objAnswer = New System.Windows.Forms.CheckBox
                     CType(objAnswer, System.Windows.Forms.CheckBox).Checked = blnChecked
-                    strQuestion = strQuestion & objRows(k).Item("Desc")
-                    intY = 12 + (k + intOfsetY) * 24
+                    strDesc = strDesc & objRows(k).Item("Desc")
+                    intY = 12 + (k + intOffsetY) * 24
                     AddHandler CType(objAnswer, System.Windows.Forms.CheckBox).CheckedChanged, AddressOf Me.AnswerType2_CheckedChange
                 Case 3
-                    strQuestion = strQuestion & objRows(k).Item("Desc")
+                    strDesc = strDesc & objRows(k).Item("Desc")
                     lblQuestion = New Label
-                    lblQuestion.Text = lblQuestion.Text & strQuestion
-                    lblQuestion.Location = New Point(8, 12 + (k + intOfsetY) * 24)
+                    lblQuestion.Text = lblQuestion.Text & strDesc
+                    lblQuestion.Location = New Point(8, 12 + (k + intOffsetY) * 24)
                     lblQuestion.Size = New Size(720, 13)
                     lblQuestion.ForeColor = Color.Black
                     objAnswer = New System.Windows.Forms.TextBox
-                    ' From here strQuestion holds the saved answer, so the shared code below puts
+                    ' From here strDesc holds the saved answer, so the shared code below puts
                     ' it into the textbox instead of a caption.
-                    strQuestion = strAnswer
+                    strDesc = strAnswer
                     Me.grpConsultation.Controls.Add(lblQuestion)
                     ' The textbox sits 18 pixels below its label, and every later row moves down
                     ' by one line.
-                    intY = 30 + (k + intOfsetY) * 24
-                    intOfsetY = intOfsetY + 1
+                    intY = 30 + (k + intOffsetY) * 24
+                    intOffsetY = intOffsetY + 1
                     AddHandler objAnswer.Validated, AddressOf Me.AnswerType3_Validated
                 Case 4
                     objAnswer = New System.Windows.Forms.RadioButton
                     CType(objAnswer, System.Windows.Forms.RadioButton).Checked = blnChecked
-                    strQuestion = strQuestion & objRows(k).Item("Desc")
-                    intY = 12 + (k + intOfsetY) * 24
+                    strDesc = strDesc & objRows(k).Item("Desc")
+                    intY = 12 + (k + intOffsetY) * 24
                     txtBox = New System.Windows.Forms.TextBox
                     txtBox.Enabled = blnChecked
                     txtBox.Text = strAnswer
-                    txtBox.Location = New Point(8, 30 + (k + intOfsetY) * 24)
+                    txtBox.Location = New Point(8, 30 + (k + intOffsetY) * 24)
                     txtBox.Size = New Size(720, 19)
-                    txtBox.Name = CStr(objRows(k).Item("ID"))
+                    txtBox.Name = objRows(k).Item("ID")
                     txtBox.Tag = objRows(k).Item("ID")
-                    intOfsetY = intOfsetY + 1
+                    intOffsetY = intOffsetY + 1
                     AddHandler txtBox.Validated, AddressOf Me.AnswerType4_Validated
                     AddHandler CType(objAnswer, System.Windows.Forms.RadioButton).CheckedChanged, AddressOf Me.AnswerType4_CheckedChange
                     AddHandler objAnswer.MouseDown, AddressOf Me.RadioUncheck_RightClick
@@ -268,16 +263,16 @@ Public Class frmShyuso
                 Case 5
                     objAnswer = New System.Windows.Forms.CheckBox
                     CType(objAnswer, System.Windows.Forms.CheckBox).Checked = blnChecked
-                    strQuestion = strQuestion & objRows(k).Item("Desc")
-                    intY = 12 + (k + intOfsetY) * 24
+                    strDesc = strDesc & objRows(k).Item("Desc")
+                    intY = 12 + (k + intOffsetY) * 24
                     txtBox = New System.Windows.Forms.TextBox
                     txtBox.Enabled = blnChecked
                     txtBox.Text = strAnswer
-                    txtBox.Name = CStr(objRows(k).Item("ID"))
-                    txtBox.Location = New Point(8, 30 + (k + intOfsetY) * 24)
+                    txtBox.Name = objRows(k).Item("ID")
+                    txtBox.Location = New Point(8, 30 + (k + intOffsetY) * 24)
                     txtBox.Size = New Size(720, 19)
                     txtBox.Tag = objRows(k).Item("ID")
-                    intOfsetY = intOfsetY + 1
+                    intOffsetY = intOffsetY + 1
                     AddHandler txtBox.Validated, AddressOf Me.AnswerType5_Validated
                     AddHandler CType(objAnswer, System.Windows.Forms.CheckBox).CheckedChanged, AddressOf Me.AnswerType5_CheckedChange
                     Me.grpConsultation.Controls.Add(txtBox)
@@ -285,25 +280,25 @@ Public Class frmShyuso
                     ' A link label has no save handler, so type 6 is shown but never stored.
                     objAnswer = New System.Windows.Forms.LinkLabel
                     CType(objAnswer, System.Windows.Forms.LinkLabel).LinkColor = Color.Black
-                    strQuestion = strQuestion & objRows(k).Item("Desc")
-                    intY = 12 + (k + intOfsetY) * 24
+                    strDesc = strDesc & objRows(k).Item("Desc")
+                    intY = 12 + (k + intOffsetY) * 24
                 Case 7
-                    ' The label starts at 50 and the combo is placed after intOfsetY is
+                    ' The label starts at 50 and the combo is placed after intOffsetY is
                     ' incremented, at 43 + 24. With k = 0 and no offset, the label is at y 50 and
                     ' the combo at y 67.
-                    intY = 50 + (k + intOfsetY) * 24
-                    strQuestion = strQuestion & objRows(k).Item("Desc")
+                    intY = 50 + (k + intOffsetY) * 24
+                    strDesc = strDesc & objRows(k).Item("Desc")
                     lblQuestion = New Label
-                    lblQuestion.Text = lblQuestion.Text & strQuestion
+                    lblQuestion.Text = lblQuestion.Text & strDesc
                     lblQuestion.Location = New Point(8, intY)
                     lblQuestion.Size = New Size(720, 13)
                     lblQuestion.ForeColor = Color.Black
                     Me.grpConsultation.Controls.Add(lblQuestion)
                     objAnswer = New System.Windows.Forms.ComboBox
-                    strQuestion = strAnswer
-                    intOfsetY = intOfsetY + 1
-                    intY = 43 + (k + intOfsetY) * 24
-                    objRow = objAnswerSystem.GetComboItems(CInt(objRows(k).Item("ID")))
+                    strDesc = strAnswer
+                    intOffsetY = intOffsetY + 1
+                    intY = 43 + (k + intOffsetY) * 24
+                    objRow = objAnswerSystem.GetComboItems(objRows(k).Item("ID"))
                     For i = 0 To objRow.Length - 1
                         CType(objAnswer, System.Windows.Forms.ComboBox).Items.Add(objRow(i).Item("Desc"))
                     Next
@@ -311,22 +306,22 @@ Public Class frmShyuso
                 Case 8
                     objAnswer = New System.Windows.Forms.RadioButton
                     CType(objAnswer, System.Windows.Forms.RadioButton).Checked = blnChecked
-                    strQuestion = strQuestion & objRows(k).Item("Desc")
-                    intY = 12 + (k + intOfsetY) * 24
+                    strDesc = strDesc & objRows(k).Item("Desc")
+                    intY = 12 + (k + intOffsetY) * 24
                     cmbBox = New System.Windows.Forms.ComboBox
                     cmbBox.Enabled = blnChecked
                     cmbBox.Text = strAnswer
-                    cmbBox.Location = New Point(8, 43 + (k + intOfsetY) * 24)
+                    cmbBox.Location = New Point(8, 43 + (k + intOffsetY) * 24)
                     cmbBox.Size = New Size(720, 19)
-                    cmbBox.Name = CStr(objRows(k).Item("ID"))
+                    cmbBox.Name = objRows(k).Item("ID")
                     cmbBox.Tag = objRows(k).Item("ID")
                     ' Types 8 and 9 reuse the type 4 handlers. The combo's Name is the answer ID,
                     ' so the lookup by tag finds it the same way as a textbox.
-                    objRow = objAnswerSystem.GetComboItems(CInt(objRows(k).Item("ID")))
+                    objRow = objAnswerSystem.GetComboItems(objRows(k).Item("ID"))
                     For i = 0 To objRow.Length - 1
                         cmbBox.Items.Add(objRow(i).Item("Desc"))
                     Next
-                    intOfsetY = intOfsetY + 1
+                    intOffsetY = intOffsetY + 1
                     AddHandler objAnswer.MouseDown, AddressOf Me.RadioUncheck_RightClick
                     AddHandler cmbBox.Validated, AddressOf Me.AnswerType4_Validated
                     AddHandler CType(objAnswer, System.Windows.Forms.RadioButton).CheckedChanged, AddressOf Me.AnswerType4_CheckedChange
@@ -334,20 +329,20 @@ Public Class frmShyuso
                 Case 9
                     objAnswer = New System.Windows.Forms.CheckBox
                     CType(objAnswer, System.Windows.Forms.CheckBox).Checked = blnChecked
-                    strQuestion = strQuestion & objRows(k).Item("Desc")
-                    intY = 12 + (k + intOfsetY) * 24
+                    strDesc = strDesc & objRows(k).Item("Desc")
+                    intY = 12 + (k + intOffsetY) * 24
                     cmbBox = New System.Windows.Forms.ComboBox
                     cmbBox.Enabled = blnChecked
                     cmbBox.Text = strAnswer
-                    cmbBox.Location = New Point(8, 43 + (k + intOfsetY) * 24)
+                    cmbBox.Location = New Point(8, 43 + (k + intOffsetY) * 24)
                     cmbBox.Size = New Size(720, 19)
-                    cmbBox.Name = CStr(objRows(k).Item("ID"))
+                    cmbBox.Name = objRows(k).Item("ID")
                     cmbBox.Tag = objRows(k).Item("ID")
-                    objRow = objAnswerSystem.GetComboItems(CInt(objRows(k).Item("ID")))
+                    objRow = objAnswerSystem.GetComboItems(objRows(k).Item("ID"))
                     For j = 0 To objRow.Length - 1
                         cmbBox.Items.Add(objRow(j).Item("Desc"))
                     Next
-                    intOfsetY = intOfsetY + 1
+                    intOffsetY = intOffsetY + 1
                     AddHandler objAnswer.MouseDown, AddressOf Me.RadioUncheck_RightClick
                     AddHandler cmbBox.Validated, AddressOf Me.AnswerType4_Validated
                     AddHandler CType(objAnswer, System.Windows.Forms.CheckBox).CheckedChanged, AddressOf Me.AnswerType4_CheckedChange
@@ -357,8 +352,8 @@ Public Class frmShyuso
             objAnswer.ForeColor = Color.Black
             objAnswer.Location = New Point(8, intY)
             objAnswer.Size = New Size(720, 24)
-            objAnswer.Text = strQuestion
-            ' Tag carries the answer ID, and every save handler converts it with CInt.
+            objAnswer.Text = strDesc
+            ' Tag carries the answer ID, which every save handler stores as the AnswerID.
             objAnswer.Name = "Answer" & objRows(k).Item("ID")
             objAnswer.Tag = objRows(k).Item("ID")
 
@@ -377,7 +372,7 @@ Public Class frmShyuso
 
         For Each objObject In Me.grpConsultation.Controls
             If TypeOf (objObject) Is RadioButton Or TypeOf (objObject) Is CheckBox Then
-                If CBool(objObject.Checked) = True Then
+                If objObject.Checked = True Then
                     objObject.BackColor = Color.DarkGray
                 Else
                     objObject.BackColor = SystemColors.Control
@@ -393,7 +388,7 @@ Public Class frmShyuso
         ' RemoveAt(0) is repeated Count times because the collection shrinks after each removal.
         ' The upper bound is read once, when the loop starts, so index 0 always holds the next
         ' control still present.
-        For i = 0 To CInt(objPanel.Controls.Count - 1)
+        For i = 0 To objPanel.Controls.Count - 1
             objPanel.Controls.RemoveAt(0)
         Next
     End Sub
