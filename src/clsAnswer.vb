@@ -102,12 +102,10 @@ Public Class clsAnswer
             Return objParents
         End Function
         Public Function IsAnswered(ByVal QuestionID As Integer, ByVal PatientID As Integer) As Boolean
-            Dim i As Integer = 0
             Dim objParents As DataRow()
             Dim objTemp As DataRow
             objParents = clsData.DataBase.Tables("Result").Select("PatientID=" & PatientID)
             For Each objTemp In objParents
-                i += 1
                 If objTemp.GetParentRow("AnswerResult")("QuestionID") = QuestionID Then
                     IsAnswered = True
                     Exit For
@@ -150,7 +148,7 @@ Public Class clsAnswer
             Dim objResult As DataRow
             Dim objResults() As DataRow
 
-            Dim dt As New DataTable("SavedResults")
+            Dim dt As DataTable
 
             dt = clsData.DataBase.Tables("Result").Copy()
             objResults = dt.Select("PatientID<>" & PatientID, "InsertDate")

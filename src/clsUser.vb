@@ -1,7 +1,4 @@
-Imports System.Windows.Forms.Application
 Public Class clsUser
-
-    Private strPath As Object
 
     Public Class TranportObject
         Private varID As Integer
@@ -59,7 +56,6 @@ Public Class clsUser
 
         Public Function add(ByVal User As TranportObject) As Boolean
             Dim objRow As DataRow
-            Dim strPath As String = StartupPath & clsConst.CST_DATA_LOCATION & clsConst.CST_DATA
 
 
             'Add User
@@ -79,7 +75,6 @@ Public Class clsUser
         End Function
 
         Public Function Authenticate(ByVal User As TranportObject) As Boolean
-            Dim strPath As String = StartupPath & clsConst.CST_DATA_LOCATION & clsConst.CST_DATA
             Dim objRows() As DataRow
             objRows = clsData.DataBase.Tables("Users").Select("UserName='" & Replace(User.UserName, "'", "''") & "' and Password='" & Replace(User.Password, "'", "''") & "'")
             If objRows.Length = 1 Then
@@ -93,7 +88,6 @@ Public Class clsUser
         End Function
 
         Public Function userExists(ByVal UserName As String) As Boolean
-            Dim strPath As String = StartupPath & clsConst.CST_DATA_LOCATION & clsConst.CST_DATA
             Dim objRows() As DataRow
             objRows = clsData.DataBase.Tables("Users").Select("UserName='" & Replace(UserName, "'", "''") & "'")
             If objRows.Length = 1 Then
@@ -127,7 +121,6 @@ Public Class clsUser
         End Function
 
         Public Function fillCombo(ByVal objCombo As ComboBox) As Boolean
-            Dim ds As New DataSet
 
             objCombo.DataSource = clsData.DataBase.Tables("Users")
             objCombo.DisplayMember = "UserName"

@@ -96,7 +96,7 @@ Public Class frmkensaku
         Dim objBL As clsPatient.BusinessLogic
         Dim objRows() As DataRow
         objBL = New clsPatient.BusinessLogic
-        objRows = objBL.selectPatient((strFilter))
+        objRows = objBL.selectPatient(strFilter)
         fillList(objRows)
     End Sub
 
@@ -112,7 +112,7 @@ Public Class frmkensaku
             objItem.SubItems.Add(CStr(objForm.getTypeLiteral(objCurrentRow("Type"))))
             objItem.SubItems.Add(CStr(objForm.getLanguageLiteral(objCurrentRow("LanguageID"))))
             objItem.SubItems.Add(CStr(objCurrentRow("FileName")))
-            objItem = lstBrowser.Items.Add(objItem)
+            lstBrowser.Items.Add(objItem)
         Next
     End Sub
 
@@ -142,7 +142,6 @@ Public Class frmkensaku
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim objBL As clsPatient.BusinessLogic
-        Dim objStyle As MsgBoxStyle
         Dim objResponse As MsgBoxResult
 
 
@@ -151,9 +150,7 @@ Public Class frmkensaku
             Exit Sub
         End If
 
-        objStyle = MsgBoxStyle.YesNo
-
-        objResponse = MsgBox("削除しますか？", objStyle, "削除！")
+        objResponse = MsgBox("削除しますか？", MsgBoxStyle.YesNo, "削除！")
         ' Any answer other than Yes cancels the delete.
         If (objResponse <> vbYes) Then
             Exit Sub

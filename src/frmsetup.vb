@@ -5,18 +5,18 @@ Public Class frmsetup
         Dim Tran As New clsUser.TranportObject
 
         If txtAddUser.Text = "" Then
-            Call MsgBox("ユーザ名を入力してください。", 16, "エラー")
+            Call MsgBox("ユーザ名を入力してください。", MsgBoxStyle.Critical, "エラー")
             Exit Sub
         End If
 
         If TxtAddPass.Text = "" Then
-            Call MsgBox("パスワードを入力してください。", 16, "エラー")
+            Call MsgBox("パスワードを入力してください。", MsgBoxStyle.Critical, "エラー")
             Exit Sub
         End If
 
         ' The name is checked exactly as typed, without trimming.
         If obj.userExists(txtAddUser.Text) Then
-            Call MsgBox("ユーザ名 " & txtAddUser.Text & " は使用できません。別のユーザ名を入力してください。。", 16, "エラー")
+            Call MsgBox("ユーザ名 " & txtAddUser.Text & " は使用できません。別のユーザ名を入力してください。。", MsgBoxStyle.Critical, "エラー")
             Exit Sub
         End If
 
@@ -49,7 +49,7 @@ Public Class frmsetup
         Dim Tran As New clsUser.TranportObject
 
         If txtChangePass.Text = "" Then
-            Call MsgBox("パスワードを入力してください。", 16, "エラー")
+            Call MsgBox("パスワードを入力してください。", MsgBoxStyle.Critical, "エラー")
             Exit Sub
         End If
 
