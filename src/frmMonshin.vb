@@ -616,7 +616,7 @@ Public Class frmMonshin
                     AddHandler objLink.Click, AddressOf Links_Click
                     ' An unanswered required question locks navigation and is kept in
                     ' colRequesteds, keyed by its ID, until ShowResults finds results for it.
-                    If objBL.IsAnswered(CInt(objLink.Tag), objPatient.ID) = False Then
+                    If objBL.IsAnswered(objLink.Tag, objPatient.ID) = False Then
                         DisableButtons()
                         objLink.BackColor = Color.LightCoral
                         colRequesteds.Add(objLink.Tag, objLink.Tag)
