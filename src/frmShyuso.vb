@@ -177,7 +177,7 @@ Public Class frmShyuso
         Dim objRow() As DataRow
         Dim objAnswerSystem As clsAnswer.BusinessLogic
         Dim objFormMaker As New clsFormMaker()
-        Dim i, j As Integer
+        Dim i As Integer
         Dim k As Short
         Dim blnChecked As Boolean
         Dim strAnswer As String
@@ -339,8 +339,8 @@ Public Class frmShyuso
                     cmbBox.Name = objRows(k).Item("ID")
                     cmbBox.Tag = objRows(k).Item("ID")
                     objRow = objAnswerSystem.GetComboItems(objRows(k).Item("ID"))
-                    For j = 0 To objRow.Length - 1
-                        cmbBox.Items.Add(objRow(j).Item("Desc"))
+                    For i = 0 To objRow.Length - 1
+                        cmbBox.Items.Add(objRow(i).Item("Desc"))
                     Next
                     intOffsetY = intOffsetY + 1
                     AddHandler objAnswer.MouseDown, AddressOf Me.RadioUncheck_RightClick
